@@ -1,0 +1,68 @@
+Public Class RankingChecker
+    ' The ID of the search being checked; Module_Regex writes it into every result website.
+    Public _id As Integer
+
+    Private Sub RankingChecker_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+
+        ' ReadConfigFile only sets keys that exist, so the defaults come first.
+        Resources.GetObject.CreateDefaultResources()
+        Resources.GetObject.ReadConfigFile()
+
+        With Resources.GetObject
+            If .GetConfigSetting("SIZEPOS") = "True" AndAlso
+                {"XPOS", "YPOS", "XSIZE", "YSIZE"}.All(Function(key) IsNumeric(.GetConfigSetting(key))) Then
+                StartPosition = FormStartPosition.Manual
+                Location = New Point(.GetConfigSetting("XPOS"), .GetConfigSetting("YPOS"))
+                Size = New Size(.GetConfigSetting("XSIZE"), .GetConfigSetting("YSIZE"))
+            End If
+        End With
+
+        Dim databaseName As String = Resources.GetObject.GetConfigSetting("DATABASENAME")
+        DBName_set(databaseName)
+
+        ' The tables are created once, for a new database file.
+        If Not IO.File.Exists(databaseName) Then
+            DataBase_Create()
+            TableSearches_Create()
+            TableResults_Create()
+            TableResultWebsites_Create()
+            TableResults_Index()
+        End If
+
+        ListviewSearches_Load()
+        ListViewItems_Update()
+
+    End Sub
+
+    ''' <summary>
+    ''' Stores the place found for the search being checked.
+    ''' </summary>
+    Public Sub ListViewItemsHit_set(place As Integer)
+        EntryResults_Create(_id, place)
+    End Sub
+
+    ''' <summary>
+    ''' Fills the Best, Latest and Change columns anew.
+    ''' </summary>
+    Public Sub ListViewItems_Update()
+        ListviewBestHits_Load()
+        ListviewLatestHits_Load()
+        ' Reads the latest hits that ListviewLatestHits_Load has just written.
+        ListviewDifference_Load()
+    End Sub
+
+    ''' <summary>
+    ''' The form has no border, so mouse-down on its background and labels is passed to
+    ''' MoveEvent_Initialize with this window's handle.
+    ''' </summary>
+    Private Sub Windows_Move(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDown, Label_Info.MouseDown
+
+        Call MoveEvent_Initialize(e, Me.Handle)
+
+    End Sub
+
+    Private Sub Button_Close_Click(sender As Object, e As EventArgs) Handles Button_Close.Click
+        Me.Close()
+    End Sub
+
+End Class

@@ -1,0 +1,35 @@
+Public Class StartTests
+    Inherits Program
+
+    <Test>
+    Public Sub NewDatabaseGetsItsTablesAndStoredSearchesAreListedWithTheirFigures()
+        Start()
+        CollectionAssert.AreEqual({"resultWebsites", "results", "searches"},
+                                  Query("SELECT name FROM sqlite_master WHERE type = 'table' AND name <> 'sqlite_sequence' ORDER BY name"))
+
+        EntrySearches_Create("fresh coffee", "beans.example", 50, "Google", "com")
+        EntrySearches_Create("green tea", "tea.example", 20, "Bing", "de")
+        For Each result In {(1, 8), (2, 3), (1, 5), (2, 7)}
+            EntryResults_Create(result.Item1, result.Item2)
+            Threading.Thread.Sleep(5)
+        Next
+
+        Dim window = Start("SIZEPOS=True", "XPOS=40", "YPOS=30", "XSIZE=700", "YSIZE=500")
+        CollectionAssert.AreEqual({"fresh coffee|1|beans.example|Google|com|50|5|5|+3",
+                                  "green tea|2|tea.example|Bing|de|20|3|7|-4"}, MainRows())
+        Assert.AreEqual(New Drawing.Rectangle(40, 30, 700, 500), window.Bounds)
+    End Sub
+
+    <Test>
+    Public Sub ReadConfigFileSetsABareKeyEmptyAndSkipsUnknownKeys()
+        Dim settings As New Resources With {.FileConfig = Path.Combine(Folder, "wrc.ini")}
+        File.WriteAllLines(settings.FileConfig, {"DELAYTIME", "UNKNOWN=5", "VARIANCETIME=3"})
+        settings.CreateDefaultResources()
+        settings.ReadConfigFile()
+
+        Assert.AreEqual("", settings.GetConfigSetting("DELAYTIME"))
+        Assert.AreEqual("3", settings.GetConfigSetting("VARIANCETIME"))
+        Assert.IsFalse(settings.Dictionary.ContainsKey("UNKNOWN"))
+    End Sub
+
+End Class
