@@ -61,6 +61,8 @@ Public Class AddSearch
     Private Sub AddSearch_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' "Google" is a designer item, so this finds it and never clears the engine.
         ComboBox_Engine.SelectedIndex = ComboBox_Engine.FindStringExact("Google")
+        ComboBox_Country.Items.Clear()
+        ComboBox_Country.Items.AddRange(Split(Resources.GetObject.GetConfigSetting("COUNTRYCODES"), ",").Distinct().ToArray())
         ' Country has no designer items; index 0 on an empty list would throw.
         If ComboBox_Country.Items.Count > 0 Then
             ComboBox_Country.SelectedIndex = 0

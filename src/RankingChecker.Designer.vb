@@ -38,6 +38,7 @@ Partial Class RankingChecker
         Me.ColumnHeader_Place = New System.Windows.Forms.ColumnHeader()
         Me.ColumnHeader_CheckingWebsite = New System.Windows.Forms.ColumnHeader()
         Me.ListView_Hits = New System.Windows.Forms.ListView()
+        Me.Button_Add = New System.Windows.Forms.Button()
         Me.ColumnHeader_Hit = New System.Windows.Forms.ColumnHeader()
         Me.ColumnHeader_Time = New System.Windows.Forms.ColumnHeader()
         Me.SuspendLayout()
@@ -185,12 +186,26 @@ Partial Class RankingChecker
         Me.ColumnHeader_Time.Text = "Time"
         Me.ColumnHeader_Time.Width = 240
         '
+        'Button_Add
+        '
+        Me.Button_Add.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Button_Add.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.Button_Add.Font = New System.Drawing.Font("Century Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button_Add.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(125, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Button_Add.Location = New System.Drawing.Point(535, 515)
+        Me.Button_Add.Name = "Button_Add"
+        Me.Button_Add.Size = New System.Drawing.Size(111, 29)
+        Me.Button_Add.TabIndex = 5
+        Me.Button_Add.Text = "Add"
+        Me.Button_Add.UseVisualStyleBackColor = True
+        '
         'RankingChecker
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(45, Byte), Integer), CType(CType(55, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(900, 560)
+        Me.Controls.Add(Me.Button_Add)
         Me.Controls.Add(Me.ListView_Hits)
         Me.Controls.Add(Me.ListView_Checking)
         Me.Controls.Add(Me.ListView_Main)
@@ -223,4 +238,5 @@ Partial Class RankingChecker
     Friend WithEvents ListView_Hits As ListView
     Friend WithEvents ColumnHeader_Hit As ColumnHeader
     Friend WithEvents ColumnHeader_Time As ColumnHeader
+    Friend WithEvents Button_Add As Button
 End Class

@@ -61,6 +61,11 @@ Public Class RankingChecker
 
     End Sub
 
+    Private Sub Button_Add_Click(sender As Object, e As EventArgs) Handles Button_Add.Click
+        ' The default instance, because EntrySearches_Create hands the new ID to it.
+        AddSearch.ShowDialog()
+    End Sub
+
     Private Sub Button_Close_Click(sender As Object, e As EventArgs) Handles Button_Close.Click
         Me.Close()
     End Sub

@@ -16,6 +16,7 @@ Public MustInherit Class Program
     <TearDown>
     Public Sub CloseProgram()
         My.MyProject.Forms.RankingChecker = Nothing
+        My.MyProject.Forms.AddSearch = Nothing
         Directory.Delete(Folder, True)
     End Sub
 
