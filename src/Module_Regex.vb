@@ -79,7 +79,7 @@ Module Module_Regex
 
                 Return False
 
-            ElseIf engine = "Google" AndAlso linkOr2Line.Contains("aclk?") Then
+            ElseIf engine = "Google" AndAlso match.Value.Contains("aclk?") Then
 
                 Return False
 

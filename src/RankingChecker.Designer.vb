@@ -39,6 +39,7 @@ Partial Class RankingChecker
         Me.ColumnHeader_CheckingWebsite = New System.Windows.Forms.ColumnHeader()
         Me.ListView_Hits = New System.Windows.Forms.ListView()
         Me.Button_Add = New System.Windows.Forms.Button()
+        Me.Button_Check = New System.Windows.Forms.Button()
         Me.ColumnHeader_Hit = New System.Windows.Forms.ColumnHeader()
         Me.ColumnHeader_Time = New System.Windows.Forms.ColumnHeader()
         Me.SuspendLayout()
@@ -199,12 +200,27 @@ Partial Class RankingChecker
         Me.Button_Add.Text = "Add"
         Me.Button_Add.UseVisualStyleBackColor = True
         '
+        'Button_Check
+        '
+        Me.Button_Check.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Button_Check.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(125, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Button_Check.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.Button_Check.Font = New System.Drawing.Font("Century Gothic", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button_Check.ForeColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(45, Byte), Integer), CType(CType(55, Byte), Integer))
+        Me.Button_Check.Location = New System.Drawing.Point(771, 515)
+        Me.Button_Check.Name = "Button_Check"
+        Me.Button_Check.Size = New System.Drawing.Size(111, 29)
+        Me.Button_Check.TabIndex = 6
+        Me.Button_Check.Text = "Check"
+        Me.Button_Check.UseVisualStyleBackColor = False
+        '
         'RankingChecker
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(45, Byte), Integer), CType(CType(55, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(900, 560)
+        Me.Controls.Add(Me.Button_Check)
         Me.Controls.Add(Me.Button_Add)
         Me.Controls.Add(Me.ListView_Hits)
         Me.Controls.Add(Me.ListView_Checking)
@@ -239,4 +255,5 @@ Partial Class RankingChecker
     Friend WithEvents ColumnHeader_Hit As ColumnHeader
     Friend WithEvents ColumnHeader_Time As ColumnHeader
     Friend WithEvents Button_Add As Button
+    Friend WithEvents Button_Check As Button
 End Class

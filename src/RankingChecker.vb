@@ -66,6 +66,60 @@ Public Class RankingChecker
         AddSearch.ShowDialog()
     End Sub
 
+    ''' <summary>
+    ''' Checks every checked search in turn: downloads its engine's result page and hands it to
+    ''' H3_Search, which lists the places and stores the place found.
+    ''' </summary>
+    Private Sub Button_Check_Click(sender As Object, e As EventArgs) Handles Button_Check.Click
+
+        Randomize()
+        Dim proxy As String = Resources.GetObject.GetConfigSetting("PROXY")
+        Dim first = True
+
+        For Each row As ListViewItem In ListView_Main.CheckedItems.Cast(Of ListViewItem).ToList()
+
+            ' Between two searches: DELAYTIME seconds plus a random share of VARIANCETIME seconds.
+            If Not first Then
+                Dim pauseEnd = Now.AddSeconds(Val(Resources.GetObject.GetConfigSetting("DELAYTIME")) +
+                                              Rnd() * Val(Resources.GetObject.GetConfigSetting("VARIANCETIME")))
+                Do While Now < pauseEnd
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(10)
+                Loop
+            End If
+            first = False
+
+            _id = row.SubItems(1).Text
+            ListView_Checking.Items.Clear()
+            ' Only the latest check's result websites are kept.
+            EntryResultWebsites_Delete(_id)
+            Label_Info.Text = "Checking " & row.Text
+            Label_Info.Refresh()
+
+            Dim engine = row.SubItems(3).Text
+            Dim phrase = Net.WebUtility.UrlEncode(row.Text)
+            Dim url = If(engine = "Bing",
+                         "http://www.bing.com/search?q=" & phrase & "&count=" & row.SubItems(5).Text & "&cc=" & row.SubItems(4).Text,
+                         "http://www.google." & row.SubItems(4).Text & "/search?q=" & phrase & "&num=" & row.SubItems(5).Text)
+            Dim page As String
+
+            Try
+                Using client As New Net.WebClient
+                    If proxy <> "" Then client.Proxy = New Net.WebProxy(proxy)
+                    page = client.DownloadString(url)
+                End Using
+            Catch ex As Net.WebException
+                ' This row ends here; the check goes on with the next one.
+                Label_Info.Text = row.Text & ": " & ex.Message
+                Continue For
+            End Try
+
+            H3_Search(page, row.SubItems(2).Text, engine)
+
+        Next
+
+    End Sub
+
     Private Sub Button_Close_Click(sender As Object, e As EventArgs) Handles Button_Close.Click
         Me.Close()
     End Sub
