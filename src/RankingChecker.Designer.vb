@@ -40,6 +40,7 @@ Partial Class RankingChecker
         Me.ListView_Hits = New System.Windows.Forms.ListView()
         Me.Button_Add = New System.Windows.Forms.Button()
         Me.Button_Check = New System.Windows.Forms.Button()
+        Me.Button_Delete = New System.Windows.Forms.Button()
         Me.ColumnHeader_Hit = New System.Windows.Forms.ColumnHeader()
         Me.ColumnHeader_Time = New System.Windows.Forms.ColumnHeader()
         Me.SuspendLayout()
@@ -214,12 +215,26 @@ Partial Class RankingChecker
         Me.Button_Check.Text = "Check"
         Me.Button_Check.UseVisualStyleBackColor = False
         '
+        'Button_Delete
+        '
+        Me.Button_Delete.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Button_Delete.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.Button_Delete.Font = New System.Drawing.Font("Century Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button_Delete.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(125, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Button_Delete.Location = New System.Drawing.Point(653, 515)
+        Me.Button_Delete.Name = "Button_Delete"
+        Me.Button_Delete.Size = New System.Drawing.Size(111, 29)
+        Me.Button_Delete.TabIndex = 7
+        Me.Button_Delete.Text = "Delete"
+        Me.Button_Delete.UseVisualStyleBackColor = True
+        '
         'RankingChecker
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(45, Byte), Integer), CType(CType(55, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(900, 560)
+        Me.Controls.Add(Me.Button_Delete)
         Me.Controls.Add(Me.Button_Check)
         Me.Controls.Add(Me.Button_Add)
         Me.Controls.Add(Me.ListView_Hits)
@@ -256,4 +271,5 @@ Partial Class RankingChecker
     Friend WithEvents ColumnHeader_Time As ColumnHeader
     Friend WithEvents Button_Add As Button
     Friend WithEvents Button_Check As Button
+    Friend WithEvents Button_Delete As Button
 End Class

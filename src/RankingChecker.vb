@@ -120,6 +120,34 @@ Public Class RankingChecker
 
     End Sub
 
+    ''' <summary>
+    ''' Shows the selected search's places over time and the result websites of its latest check.
+    ''' </summary>
+    Private Sub ListView_Main_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListView_Main.SelectedIndexChanged
+        If ListView_Main.SelectedItems.Count = 0 Then Exit Sub
+        ListHits_Load(ListView_Main.SelectedItems(0).SubItems(1).Text)
+        ListChecking_Load(ListView_Main.SelectedItems(0).SubItems(1).Text)
+    End Sub
+
+    Private Sub Button_Delete_Click(sender As Object, e As EventArgs) Handles Button_Delete.Click
+
+        If ListView_Main.SelectedItems.Count = 0 Then
+            Label_Info.Text = "Select the search to delete"
+            Exit Sub
+        End If
+
+        Dim row = ListView_Main.SelectedItems(0)
+        ' Foreign keys are off, so each table needs its own delete.
+        EntrySearches_Delete(row.SubItems(1).Text)
+        EntryResults_Delete(row.SubItems(1).Text)
+        EntryResultWebsites_Delete(row.SubItems(1).Text)
+        row.Remove()
+        ListView_Hits.Items.Clear()
+        ListView_Checking.Items.Clear()
+        Label_Info.Text = "Search deleted: " & row.Text
+
+    End Sub
+
     Private Sub Button_Close_Click(sender As Object, e As EventArgs) Handles Button_Close.Click
         Me.Close()
     End Sub
