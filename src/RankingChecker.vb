@@ -125,8 +125,9 @@ Public Class RankingChecker
     ''' </summary>
     Private Sub ListView_Main_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListView_Main.SelectedIndexChanged
         If ListView_Main.SelectedItems.Count = 0 Then Exit Sub
-        ListHits_Load(ListView_Main.SelectedItems(0).SubItems(1).Text)
-        ListChecking_Load(ListView_Main.SelectedItems(0).SubItems(1).Text)
+        Dim searchID = ListView_Main.SelectedItems(0).SubItems(1).Text
+        ListHits_Load(searchID)
+        ListChecking_Load(searchID)
     End Sub
 
     Private Sub Button_Delete_Click(sender As Object, e As EventArgs) Handles Button_Delete.Click
@@ -137,10 +138,11 @@ Public Class RankingChecker
         End If
 
         Dim row = ListView_Main.SelectedItems(0)
+        Dim searchID = row.SubItems(1).Text
         ' Foreign keys are off, so each table needs its own delete.
-        EntrySearches_Delete(row.SubItems(1).Text)
-        EntryResults_Delete(row.SubItems(1).Text)
-        EntryResultWebsites_Delete(row.SubItems(1).Text)
+        EntrySearches_Delete(searchID)
+        EntryResults_Delete(searchID)
+        EntryResultWebsites_Delete(searchID)
         row.Remove()
         ListView_Hits.Items.Clear()
         ListView_Checking.Items.Clear()
