@@ -21,6 +21,20 @@ Public Class StartTests
     End Sub
 
     <Test>
+    Public Sub DraggingTheBackgroundMovesTheWindow()
+        Dim window = Start("SIZEPOS=True", "XPOS=100", "YPOS=100", "XSIZE=700", "YSIZE=500")
+        Application.DoEvents()
+
+        Dim drag = Process.Start("xdotool", "mousemove 110 110 mousedown 1 sleep 0.3 mousemove 150 140 sleep 0.3 mouseup 1")
+        Do Until drag.HasExited
+            Application.DoEvents()
+        Loop
+        Application.DoEvents()
+
+        Assert.AreEqual(New Drawing.Point(140, 130), window.Location)
+    End Sub
+
+    <Test>
     Public Sub ReadConfigFileSetsABareKeyEmptyAndSkipsUnknownKeys()
         Dim settings As New Resources With {.FileConfig = Path.Combine(Folder, "wrc.ini")}
         File.WriteAllLines(settings.FileConfig, {"DELAYTIME", "UNKNOWN=5", "VARIANCETIME=3"})
