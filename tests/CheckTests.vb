@@ -84,8 +84,7 @@ Public Class CheckTests
                                      google("www.beans.example/shop"), google("www.after.example")}), "beans.example", "Google")
         H3_Search(String.Join(vbLf, {bing("www.msn.com/ad"), bing("www.tea.example")}), "tea.example", "Bing")
 
-        CollectionAssert.AreEqual({"1|cafe.example", "2|beans.example", "1|www.tea.example"},
-                                  window.ListView_Checking.Items.Cast(Of ListViewItem).Select(Function(row) row.Text & "|" & row.SubItems(1).Text))
+        CollectionAssert.AreEqual({"1|cafe.example", "2|beans.example", "1|www.tea.example"}, Rows(window.ListView_Checking))
     End Sub
 
 End Class

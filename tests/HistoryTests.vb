@@ -6,16 +6,9 @@ Public Class HistoryTests
         Start()
         EntrySearches_Create("fresh coffee", "beans.example", 50, "Google", "com")
         EntrySearches_Create("green tea", "tea.example", 50, "Bing", "de")
-        For Each result In {(1, 8), (2, 3), (1, 5)}
-            EntryResults_Create(result.Item1, result.Item2)
-            Threading.Thread.Sleep(5)
-        Next
+        StoreResults((1, 8), (2, 3), (1, 5))
         EntryResultWebsites_Create(New List(Of String) From {"1|1|cafe.example", "1|2|beans.example", "2|1|tea.example"})
         Return Start()
-    End Function
-
-    Private Function Rows(list As ListView) As IEnumerable(Of String)
-        Return list.Items.Cast(Of ListViewItem).Select(Function(row) row.Text & "|" & row.SubItems(1).Text)
     End Function
 
     <Test>

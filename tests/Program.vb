@@ -49,6 +49,19 @@ Public MustInherit Class Program
         Return rows
     End Function
 
+    ''' <summary>Stores results (search ID, place) in this order, each a little later than the one before.</summary>
+    Protected Sub StoreResults(ParamArray results() As (searchID As Integer, hit As Integer))
+        For Each result In results
+            EntryResults_Create(result.searchID, result.hit)
+            Threading.Thread.Sleep(5)
+        Next
+    End Sub
+
+    ''' <summary>The first two columns of a list's rows, each as "text|text".</summary>
+    Protected Function Rows(list As ListView) As IEnumerable(Of String)
+        Return list.Items.Cast(Of ListViewItem).Select(Function(row) row.Text & "|" & row.SubItems(1).Text)
+    End Function
+
     ''' <summary>The subitems of ListView_Main's rows, each as "text|text".</summary>
     Protected Function MainRows() As List(Of String)
         Return My.MyProject.Forms.RankingChecker.ListView_Main.Items.Cast(Of ListViewItem).Select(

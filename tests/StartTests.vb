@@ -9,10 +9,7 @@ Public Class StartTests
 
         EntrySearches_Create("fresh coffee", "beans.example", 50, "Google", "com")
         EntrySearches_Create("green tea", "tea.example", 20, "Bing", "de")
-        For Each result In {(1, 8), (2, 3), (1, 5), (2, 7)}
-            EntryResults_Create(result.Item1, result.Item2)
-            Threading.Thread.Sleep(5)
-        Next
+        StoreResults((1, 8), (2, 3), (1, 5), (2, 7))
 
         Dim window = Start("SIZEPOS=True", "XPOS=40", "YPOS=30", "XSIZE=700", "YSIZE=500")
         CollectionAssert.AreEqual({"fresh coffee|1|beans.example|Google|com|50|5|5|+3",
