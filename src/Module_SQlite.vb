@@ -66,6 +66,7 @@ Module Module_SQlite
             _addResult.SubItems.Add("-")
             RankingChecker.ListView_Main.Items.Add(_addResult)
         End While
+        _sqReader.Close()
 
         _sqCom.Dispose()
         _sqCon.Close()
@@ -93,6 +94,7 @@ Module Module_SQlite
                 End If
             Next
         End While
+        _sqReader.Close()
 
         _sqCom.Dispose()
         _sqCon.Close()
@@ -121,6 +123,7 @@ Module Module_SQlite
                 End If
             Next
         End While
+        _sqReader.Close()
 
         _sqCom.Dispose()
         _sqCon.Close()
@@ -133,7 +136,7 @@ Module Module_SQlite
 
         Dim _sqCom = _sqCon.CreateCommand()
         _sqCom.CommandText = <![CDATA[
-                SELECT searchID, hit
+                SELECT searchID, hit, MAX(time)
                 FROM results
                 WHERE time < (SELECT MAX(time)
                     FROM results AS r2
@@ -170,6 +173,7 @@ Module Module_SQlite
                 End Try
             Next
         End While
+        _sqReader.Close()
 
         _sqCom.Dispose()
         _sqCon.Close()
@@ -197,6 +201,7 @@ Module Module_SQlite
 
             RankingChecker.ListView_Hits.Items.Add(_addResult)
         End While
+        _sqReader.Close()
 
         _sqCom.Dispose()
         _sqCon.Close()
@@ -223,6 +228,7 @@ Module Module_SQlite
 
             RankingChecker.ListView_Checking.Items.Add(_addResult)
         End While
+        _sqReader.Close()
 
         _sqCom.Dispose()
         _sqCon.Close()
@@ -288,7 +294,13 @@ Module Module_SQlite
         _sqCom.Parameters.AddWithValue("@engine", engine)
         _sqCom.Parameters.AddWithValue("@country", country)
         _sqCom.Parameters.AddWithValue("@searchLimit", searchLimit)
-        _sqCom.ExecuteNonQuery()
+        Try
+            _sqCom.ExecuteNonQuery()
+        Catch
+            _sqCom.Dispose()
+            _sqCon.Close()
+            Throw
+        End Try
         _sqCom.Parameters.Clear()
 
         ' last_insert_rowid is per connection, so it must run on this same connection before it
@@ -300,6 +312,7 @@ Module Module_SQlite
             ' Gives the new search ID to AddSearch.currentID.
             AddSearch.currentID = _sqReader.Item(0)
         End While
+        _sqReader.Close()
 
         _sqCom.Dispose()
         _sqCon.Close()

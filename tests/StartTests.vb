@@ -9,10 +9,10 @@ Public Class StartTests
 
         EntrySearches_Create("fresh coffee", "beans.example", 50, "Google", "com")
         EntrySearches_Create("green tea", "tea.example", 20, "Bing", "de")
-        StoreResults((1, 8), (2, 3), (1, 5), (2, 7))
+        StoreResults((1, 8), (2, 3), (1, 5), (2, 7), (1, 6))
 
         Dim window = Start("SIZEPOS=True", "XPOS=40", "YPOS=30", "XSIZE=700", "YSIZE=500")
-        CollectionAssert.AreEqual({"fresh coffee|1|beans.example|Google|com|50|5|5|+3",
+        CollectionAssert.AreEqual({"fresh coffee|1|beans.example|Google|com|50|5|6|-1",
                                   "green tea|2|tea.example|Bing|de|20|3|7|-4"}, MainRows())
         Assert.AreEqual(New Drawing.Rectangle(40, 30, 700, 500), window.Bounds)
     End Sub
