@@ -3,24 +3,24 @@ Imports System.Text.RegularExpressions
 Module Module_Regex
 
     Private _websiteList As List(Of String)
-    Private _counter = 0
-    Private _limit = 0
-    Private _regexpattern1 = ""
-    Private _regexpattern2 = ""
+    Private _counter As Integer = 0
+    Private _limit As Integer = 0
+    Private _resultPattern As String = ""
+    Private _linkPattern As String = ""
 
     Public Sub H3_Search(ByVal searchHTML As String, ByVal website As String, ByVal engine As String)
 
         If engine = "Google" Then
 
-            _regexpattern1 = "<h3.+?\<cite.+?>(.+?)\s"
+            _resultPattern = "<h3.+?\<cite.+?>(.+?)\s"
 
-            _regexpattern2 = "^(https?:\/\/)?(www\.)?([a-zA-Z0-9]+(-?[a-zA-Z0-9])*\.)+([\w]{2,})(\/\S*)?"
+            _linkPattern = "^(https?:\/\/)?(www\.)?([a-zA-Z0-9]+(-?[a-zA-Z0-9])*\.)+([\w]{2,})(\/\S*)?"
 
         ElseIf engine = "Bing" Then
 
-            _regexpattern1 = "<h2>(.+?)</h2>"
+            _resultPattern = "<h2>(.+?)</h2>"
 
-            _regexpattern2 = "href(.+?)://(.+?)("".+?h=)"
+            _linkPattern = "href(.+?)://(.+?)("".+?h=)"
 
             searchHTML = Regex.Replace(searchHTML, "[\r\n]", "") 'Entfernt alle Zeilenumbrüche im HTML Code damit man später den kompletten inhalt eines H2 Tags erhält
 
@@ -28,15 +28,15 @@ Module Module_Regex
 
         ' The loop ends at the first hit, so the stored list holds the results up to and including
         ' the hit, or every result when there is none.
-        Dim match = Regex.Match(searchHTML, _regexpattern1)
-        Dim whileEndOne = False
+        Dim match = Regex.Match(searchHTML, _resultPattern)
+        Dim websiteFound = False
 
         _websiteList = New List(Of String)
 
-        Do While match.Success And whileEndOne = False
-            whileEndOne = URL_Search(match.Groups(1).Value, website, engine)
+        Do While match.Success And websiteFound = False
+            websiteFound = URL_Search(match.Groups(1).Value, website, engine)
 
-            If whileEndOne = True Then
+            If websiteFound = True Then
 
                 RankingChecker.Label_Info.Text = "Found website at " & _counter & ". place "
 
@@ -55,10 +55,10 @@ Module Module_Regex
 
     End Sub
 
-    Private Function URL_Search(ByVal searchHTML As String, ByVal searchPhrase As String, ByVal engine As String) As Object
+    Private Function URL_Search(ByVal resultHTML As String, ByVal website As String, ByVal engine As String) As Boolean
 
-        Dim match = Regex.Match(searchHTML, _regexpattern2)
-        Dim linkOr2Line As String
+        Dim match = Regex.Match(resultHTML, _linkPattern)
+        Dim resultWebsite As String
 
         If match.Success Then
 
@@ -66,16 +66,16 @@ Module Module_Regex
 
                 ' Only the last repeated label is kept, so "sub.example.com/page" gives "example."
                 ' plus "com", which is "example.com".
-                linkOr2Line = match.Groups(3).Value + match.Groups(5).Value
+                resultWebsite = match.Groups(3).Value + match.Groups(5).Value
 
             ElseIf engine = "Bing" Then
 
-                linkOr2Line = match.Groups(2).Value
+                resultWebsite = match.Groups(2).Value
 
             End If
 
             ' Ad links return before the counter increases, so they never take a place.
-            If engine = "Bing" AndAlso linkOr2Line.Contains("msn.com") Then
+            If engine = "Bing" AndAlso resultWebsite.Contains("msn.com") Then
 
                 Return False
 
@@ -89,22 +89,22 @@ Module Module_Regex
 
             Dim item = New ListViewItem(_counter.ToString(), 1)
 
-            If (InStr(linkOr2Line, "://") > 0) Then
+            If (InStr(resultWebsite, "://") > 0) Then
 
-                linkOr2Line = Mid(linkOr2Line, InStr(linkOr2Line, "://") + 3)
+                resultWebsite = Mid(resultWebsite, InStr(resultWebsite, "://") + 3)
 
             End If
 
-            linkOr2Line = linkOr2Line.Replace("%3F", "?").Replace("%3D", "=")
+            resultWebsite = resultWebsite.Replace("%3F", "?").Replace("%3D", "=")
 
             ' Each entry is stored as "id|place|address".
-            _websiteList.Add(RankingChecker._id & "|" & _counter & "|" & linkOr2Line)
+            _websiteList.Add(RankingChecker._id & "|" & _counter & "|" & resultWebsite)
 
-            item.SubItems.Add(linkOr2Line)
+            item.SubItems.Add(resultWebsite)
 
             RankingChecker.ListView_Checking.Items.Add(item)
 
-            If linkOr2Line.Contains(searchPhrase) Then
+            If resultWebsite.Contains(website) Then
 
                 Return True
 
