@@ -2,25 +2,25 @@ Imports System.Data.SQLite
 
 Module Module_SQlite
     'DATABASE
-    Private _dbName As String
+    Private _connectionString As String
     ''' <summary>
     ''' Builds the connection string every other member uses, so it must run before any of them.
     ''' Foreign keys are off, so the REFERENCES clauses are not enforced and deleting a search
     ''' leaves its results and websites unless they are deleted separately.
     ''' </summary>
     Public Sub DBName_set(name As String)
-        _dbName = "Data Source=" & name & ";foreign keys=false;"
+        _connectionString = "Data Source=" & name & ";foreign keys=false;"
     End Sub
     ''' <summary>
     ''' Opening a connection to a missing file makes SQLite create an empty database.
     ''' </summary>
     Public Sub DataBase_Create()
-        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _dbName}
+        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _connectionString}
         _sqCon.Open()
         _sqCon.Close()
     End Sub
     Public Sub DataBase_Delete()
-        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _dbName}
+        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _connectionString}
         _sqCon.Open()
         _sqCon.Dispose()
         _sqCon.Close()
@@ -30,7 +30,7 @@ Module Module_SQlite
     'SELECT
     Public Sub ListviewSearches_Load()
         Dim _sqCon As New SQLiteConnection
-        _sqCon.ConnectionString = _dbName
+        _sqCon.ConnectionString = _connectionString
         _sqCon.Open()
 
         Dim _sqCom = _sqCon.CreateCommand()
@@ -74,7 +74,7 @@ Module Module_SQlite
 
     Public Sub ListviewBestHits_Load()
         Dim _sqCon As New SQLiteConnection
-        _sqCon.ConnectionString = _dbName
+        _sqCon.ConnectionString = _connectionString
         _sqCon.Open()
 
         Dim _sqCom = _sqCon.CreateCommand()
@@ -102,7 +102,7 @@ Module Module_SQlite
 
     Public Sub ListviewLatestHits_Load()
         Dim _sqCon As New SQLiteConnection
-        _sqCon.ConnectionString = _dbName
+        _sqCon.ConnectionString = _connectionString
         _sqCon.Open()
 
         Dim _sqCom = _sqCon.CreateCommand()
@@ -131,7 +131,7 @@ Module Module_SQlite
 
     Public Sub ListviewDifference_Load()
         Dim _sqCon As New SQLiteConnection
-        _sqCon.ConnectionString = _dbName
+        _sqCon.ConnectionString = _connectionString
         _sqCon.Open()
 
         Dim _sqCom = _sqCon.CreateCommand()
@@ -145,18 +145,16 @@ Module Module_SQlite
             ]]>.Value
         Dim _sqReader As SQLiteDataReader = _sqCom.ExecuteReader()
 
-        Dim index As Integer = 0
         ' Must run after ListviewLatestHits_Load, because it reads the latest hit from subitem 7.
         While _sqReader.Read()
-            index += 1
             Dim searchID = _sqReader.Item(0)
-            Dim latestHit = _sqReader.Item(1)
+            Dim previousHit = _sqReader.Item(1)
             For Each item As ListViewItem In RankingChecker.ListView_Main.Items
                 Try
                     If item.SubItems(7).Text <> "-" Then
                         ' Earlier hit minus latest hit, so moving up is positive. For example, 8
                         ' then 5 gives "+3"; 5 then 8 gives "-3"; no change gives "0".
-                        Dim differenceHits As String = latestHit - item.SubItems(7).Text
+                        Dim differenceHits As String = previousHit - item.SubItems(7).Text
                         If differenceHits > 0 Then
                             differenceHits = "+" & differenceHits
                         End If
@@ -181,7 +179,7 @@ Module Module_SQlite
 
     Public Sub ListHits_Load(tosearchID)
         Dim _sqCon As New SQLiteConnection
-        _sqCon.ConnectionString = _dbName
+        _sqCon.ConnectionString = _connectionString
         _sqCon.Open()
 
         Dim _sqCom = _sqCon.CreateCommand()
@@ -196,7 +194,7 @@ Module Module_SQlite
             Dim time As String = _sqReader.Item(1)
 
             Dim _addResult As ListViewItem
-            _addResult = New ListViewItem(hit.ToString, 1)
+            _addResult = New ListViewItem(hit, 1)
             _addResult.SubItems.Add(time)
 
             RankingChecker.ListView_Hits.Items.Add(_addResult)
@@ -209,7 +207,7 @@ Module Module_SQlite
 
     Public Sub ListChecking_Load(tosearchID)
         Dim _sqCon As New SQLiteConnection
-        _sqCon.ConnectionString = _dbName
+        _sqCon.ConnectionString = _connectionString
         _sqCon.Open()
 
         Dim _sqCom = _sqCon.CreateCommand()
@@ -223,7 +221,7 @@ Module Module_SQlite
             Dim website As String = _sqReader.Item(1)
 
             Dim _addResult As ListViewItem
-            _addResult = New ListViewItem(hit.ToString, 1)
+            _addResult = New ListViewItem(hit, 1)
             _addResult.SubItems.Add(website)
 
             RankingChecker.ListView_Checking.Items.Add(_addResult)
@@ -236,7 +234,7 @@ Module Module_SQlite
 
     'TABLE
     Public Sub TableSearches_Create()
-        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _dbName}
+        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _connectionString}
         _sqCon.Open()
         Dim _sqCom = _sqCon.CreateCommand
         ' This has no IF NOT EXISTS, so it throws on a database that already has the table and
@@ -248,7 +246,7 @@ Module Module_SQlite
         _sqCon.Close()
     End Sub
     Public Sub TableResults_Create()
-        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _dbName}
+        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _connectionString}
         _sqCon.Open()
         Dim _sqCom = _sqCon.CreateCommand
         ' The default time keeps milliseconds, so two results saved in the same second still order
@@ -259,7 +257,7 @@ Module Module_SQlite
         _sqCon.Close()
     End Sub
     Public Sub TableResultWebsites_Create()
-        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _dbName}
+        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _connectionString}
         _sqCon.Open()
         Dim _sqCom = _sqCon.CreateCommand
         _sqCom.CommandText = "CREATE TABLE IF NOT EXISTS resultWebsites (searchID INTEGER, hit INTEGER, website TEXT, FOREIGN KEY (searchID) REFERENCES searches (ID));"
@@ -270,7 +268,7 @@ Module Module_SQlite
 
     'INDEX
     Public Sub TableResults_Index()
-        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _dbName}
+        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _connectionString}
         _sqCon.Open()
         Dim _sqCom = _sqCon.CreateCommand
         ' Every results query filters or groups by searchID.
@@ -283,7 +281,7 @@ Module Module_SQlite
     'INSERT
     Public Sub EntrySearches_Create(phrase As String, website As String, searchLimit As Integer, engine As String, country As String)
         Dim _sqCon As New SQLiteConnection
-        _sqCon.ConnectionString = _dbName
+        _sqCon.ConnectionString = _connectionString
         _sqCon.Open()
 
         Dim _sqCom = _sqCon.CreateCommand()
@@ -319,7 +317,7 @@ Module Module_SQlite
     End Sub
 
     Public Sub EntryResults_Create(searchID As Integer, hit As Integer)
-        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _dbName}
+        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _connectionString}
         _sqCon.Open()
         Dim _sqCom = _sqCon.CreateCommand
         ' Both values are Integers, so only numbers reach the SQL text.
@@ -331,7 +329,7 @@ Module Module_SQlite
 
     Public Sub EntryResultWebsites_Create(_websiteList As List(Of String))
         Dim _sqCon As New SQLiteConnection
-        _sqCon.ConnectionString = _dbName
+        _sqCon.ConnectionString = _connectionString
         _sqCon.Open()
 
         Dim _sqCom = _sqCon.CreateCommand()
@@ -357,7 +355,7 @@ Module Module_SQlite
 
     'DELETE
     Public Sub EntryResults_Delete(searchID As Integer)
-        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _dbName}
+        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _connectionString}
         _sqCon.Open()
         Dim _sqCom = _sqCon.CreateCommand
         _sqCom.CommandText = String.Format("DELETE FROM results WHERE searchID = {0}", searchID)
@@ -367,7 +365,7 @@ Module Module_SQlite
     End Sub
 
     Public Sub EntrySearches_Delete(searchID As Integer)
-        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _dbName}
+        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _connectionString}
         _sqCon.Open()
         Dim _sqCom = _sqCon.CreateCommand
         ' Removes only the search row. Its results and resultWebsites rows need their own delete
@@ -379,7 +377,7 @@ Module Module_SQlite
     End Sub
 
     Public Sub EntryResultWebsites_Delete(searchID As Integer)
-        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _dbName}
+        Dim _sqCon As SQLiteConnection = New SQLiteConnection With {.ConnectionString = _connectionString}
         _sqCon.Open()
         Dim _sqCom = _sqCon.CreateCommand
         _sqCom.CommandText = String.Format("DELETE FROM resultWebsites WHERE searchID = {0}", searchID)
