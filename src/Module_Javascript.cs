@@ -1,5 +1,4 @@
 using Microsoft.VisualBasic;
-using Microsoft.VisualBasic.CompilerServices;
 using System;
 
 static class Module_Javascript
@@ -8,10 +7,10 @@ static class Module_Javascript
     /// Opened once, writable, when the class is first used. Each is null if the subkey does not
     /// exist under the current user, and the methods treat that as an unsupported computer.
     /// </summary>
-    static object key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(@"Software\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_BROWSER_EMULATION", true);
-    static object keyLocalFiles = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(@"Software\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_LOCALMACHINE_LOCKDOWN\Settings\LOCALMACHINE_CD_UNLOCK", true);
-    static object keyMyComputer = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(@"Software\Microsoft\Windows\CurrentVersion\Internet Settings\Zones\0", true);
-    static object notWorkingText = @"JavaScript無効化機能は使用できないコンピューターです";
+    static Microsoft.Win32.RegistryKey key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(@"Software\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_BROWSER_EMULATION", true);
+    static Microsoft.Win32.RegistryKey keyLocalFiles = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(@"Software\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_LOCALMACHINE_LOCKDOWN\Settings\LOCALMACHINE_CD_UNLOCK", true);
+    static Microsoft.Win32.RegistryKey keyMyComputer = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(@"Software\Microsoft\Windows\CurrentVersion\Internet Settings\Zones\0", true);
+    static string notWorkingText = @"JavaScript無効化機能は使用できないコンピューターです";
 
     public static void Javascript_Disable()
     {
@@ -19,37 +18,35 @@ static class Module_Javascript
         // written, so these checks never leave the keys half changed.
         if (key == null)
         {
-            My.MyProject.Forms.RankingChecker.Label_Info.Text = Conversions.ToString(notWorkingText);
+            My.MyProject.Forms.RankingChecker.Label_Info.Text = notWorkingText;
             return;
         }
         if (keyLocalFiles == null)
         {
-            My.MyProject.Forms.RankingChecker.Label_Info.Text = Conversions.ToString(notWorkingText);
+            My.MyProject.Forms.RankingChecker.Label_Info.Text = notWorkingText;
             return;
         }
         if (keyMyComputer == null)
         {
-            My.MyProject.Forms.RankingChecker.Label_Info.Text = Conversions.ToString(notWorkingText);
+            My.MyProject.Forms.RankingChecker.Label_Info.Text = notWorkingText;
             return;
         }
 
         try
         {
-            // This is a late-bound call to SetValue. The integer 1400 becomes the value name
-            // "1400", and the string value is converted to a DWORD number. The writes run in
-            // order, so a failure on a later key leaves the earlier keys already changed.
-            NewLateBinding.LateCall(key, null, "SetValue", new object[] { 1400, "1400", Microsoft.Win32.RegistryValueKind.DWord }, null, null, null, true);
+            // The string value is converted to a DWORD number. The writes run in order, so a
+            // failure on a later key leaves the earlier keys already changed.
+            key.SetValue("1400", "1400", Microsoft.Win32.RegistryValueKind.DWord);
 
-            NewLateBinding.LateCall(keyLocalFiles, null, "SetValue", new object[] { 1400, "1400", Microsoft.Win32.RegistryValueKind.DWord }, null, null, null, true);
+            keyLocalFiles.SetValue("1400", "1400", Microsoft.Win32.RegistryValueKind.DWord);
 
-            NewLateBinding.LateCall(keyMyComputer, null, "SetValue", new object[] { 1400, "1400", Microsoft.Win32.RegistryValueKind.DWord }, null, null, null, true);
+            keyMyComputer.SetValue("1400", "1400", Microsoft.Win32.RegistryValueKind.DWord);
         }
         catch (Exception ex)
         {
-            var e = ex;
             // The exception is shown to the user and not rethrown, so callers cannot tell that a
             // write failed.
-            Interaction.MsgBox(e, MsgBoxStyle.OkOnly);
+            Interaction.MsgBox(ex, MsgBoxStyle.OkOnly);
         }
     }
 
@@ -57,33 +54,32 @@ static class Module_Javascript
     {
         if (key == null)
         {
-            My.MyProject.Forms.RankingChecker.Label_Info.Text = Conversions.ToString(notWorkingText);
+            My.MyProject.Forms.RankingChecker.Label_Info.Text = notWorkingText;
             return;
         }
         if (keyLocalFiles == null)
         {
-            My.MyProject.Forms.RankingChecker.Label_Info.Text = Conversions.ToString(notWorkingText);
+            My.MyProject.Forms.RankingChecker.Label_Info.Text = notWorkingText;
             return;
         }
         if (keyMyComputer == null)
         {
-            My.MyProject.Forms.RankingChecker.Label_Info.Text = Conversions.ToString(notWorkingText);
+            My.MyProject.Forms.RankingChecker.Label_Info.Text = notWorkingText;
             return;
         }
 
         try
         {
             // This writes the same value names as Javascript_Disable, with 0 as the DWORD.
-            NewLateBinding.LateCall(key, null, "SetValue", new object[] { 1400, "0", Microsoft.Win32.RegistryValueKind.DWord }, null, null, null, true);
+            key.SetValue("1400", "0", Microsoft.Win32.RegistryValueKind.DWord);
 
-            NewLateBinding.LateCall(keyLocalFiles, null, "SetValue", new object[] { 1400, "0", Microsoft.Win32.RegistryValueKind.DWord }, null, null, null, true);
+            keyLocalFiles.SetValue("1400", "0", Microsoft.Win32.RegistryValueKind.DWord);
 
-            NewLateBinding.LateCall(keyMyComputer, null, "SetValue", new object[] { 1400, "0", Microsoft.Win32.RegistryValueKind.DWord }, null, null, null, true);
+            keyMyComputer.SetValue("1400", "0", Microsoft.Win32.RegistryValueKind.DWord);
         }
         catch (Exception ex)
         {
-            var e = ex;
-            Interaction.MsgBox(e, MsgBoxStyle.OkOnly);
+            Interaction.MsgBox(ex, MsgBoxStyle.OkOnly);
         }
     }
 }
