@@ -25,13 +25,13 @@ Public Class Resources
 
     Function GetConfigSetting(ByVal key As String)
 
-        Return Dictionary.Item(key).ToString
+        Return Dictionary.Item(key)
 
     End Function
 
     Function GetConfigSettingColor(ByVal key As String)
 
-        Return Split(Dictionary.Item(key).ToString, ",")
+        Return Split(Dictionary.Item(key), ",")
 
     End Function
 
